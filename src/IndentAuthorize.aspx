@@ -10,6 +10,7 @@
         type="text/css" />
     <link href="../CSS/jquery-DT-pagination.css" rel="stylesheet" type="text/css" />
     <script src="../Scripts/PatientRegistration.js" type="text/javascript"></script>
+    <script src="../Scripts/jquery-1.8.3.js" type="text/javascript"></script>
     <script src="../Scripts/jquery-ui.js" type="text/javascript"></script>
     <script src="../Scripts/CurrencyTextBox.js" type="text/javascript"></script>
     <script src="../jqueryui/js/jquery.dataTables.js" type="text/javascript"></script>
@@ -58,7 +59,7 @@
     <script src="../Scripts/CommonValidation.js" type="text/javascript"></script>
 
     <script type="text/javascript" language="javascript">
-        $(document).ready(function () {
+        function searchDates() {
             if ($("#ChkSearchDate").attr('checked')) {
                 $('#txtFdate').removeAttr('disabled');
                 $('#txtTodate').removeAttr('disabled')
@@ -66,6 +67,16 @@
                 $('#txtFdate').attr('disabled', 'disabled');
                 $('#txtTodate').attr('disabled', 'disabled')
             }
+        }
+        $(document).ready(function () {
+            searchDates();
+            Sys.WebForms.PageRequestManager.getInstance().add_endRequest(searchDates);
+        }).on('click', '#ChkSearchDate', searchDates).on('keyup change', '.authrty', function () {
+            showtxt(this);
+        }).on('focus', '.supplr', function () {
+            $(this).autocomplete({ source: 'SupplierList.ashx', minLength: 0, select: function (event, ui) {
+                $(this).closest("tr").find('[id*=_suplhidden]').val(ui.item.code);
+            } });
         })
 
         function Search() {
@@ -82,8 +93,8 @@
         function showtxt(rowcount) {
             var rowcount = rowcount.id;
             var sno = rowcount.split("row_")[1];
-            var authoritytxt = $('#' + rowcount).closest("tr").find('#authoritytxt').val();
-            $('#authorityhidden').val(authoritytxt);
+            var authoritytxt = $('#' + rowcount).closest("tr").find('.authrty').val();
+            $('#' + rowcount).closest("tr").find('[id*=_authorityhidden]').val(authoritytxt);
             $('#ArrAdd').show();
             var $img = $('#ArrAdd');
             $img.position({
@@ -259,6 +270,7 @@
                                 </table>
                             </FooterTemplate>
                         </asp:Repeater>
+                        <input type="button" id="saveBTN" value="Save" class="NewButton" onclick="saveclk();" />
                         <asp:Button ID="Button1" runat="server" Text="" CssClass="hide" />
                             <asp:Button ID="Button2" runat="server" Text="" CssClass="hide" />
                             
