@@ -7,7 +7,6 @@ cd "$(dirname "$0")"
 PORT="${PORT:-8080}"
 run="$PWD/.run/$PORT"
 mkdir -p "$run"
-export MONO_IOMAP=all
 dotnet build App.slnx -nologo -v:q >"$run/build.log" || { cat "$run/build.log"; exit 1; }
 
 started=()
@@ -20,11 +19,11 @@ cleanup() {
 trap cleanup EXIT
 trap 'exit 0' INT TERM
 
-if ! mysqladmin ping --silent 2>/dev/null; then
+if ! mysqladmin ping --silent >/dev/null 2>&1; then
   mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
   mysqld_safe --bind-address=127.0.0.1 >"$run/mariadb.log" 2>&1 &
   stop_db=yes
-  for _ in $(seq 60); do mysqladmin ping --silent 2>/dev/null && break; sleep 1; done
+  for _ in $(seq 60); do mysqladmin ping --silent >/dev/null 2>&1 && break; sleep 1; done
 fi
 new=$(mysql -N -e "SELECT COUNT(*) = 0 FROM information_schema.schemata WHERE schema_name = 'pharmacystore'")
 mysql -e "CREATE DATABASE IF NOT EXISTS pharmacystore;
