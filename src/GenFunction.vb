@@ -33,8 +33,8 @@ Public Class GenFunction
     End Sub
 
     'Runs the script in the browser after a full or a partial (UpdatePanel) postback; every call of a request runs.
-    'The flag is the callers' own; the registration is the same either way.
-    Public Sub RunScript(ByVal page As Page, ByVal script As String, Optional ByVal addScriptTags As Boolean = True)
+    'The callers' flag changes nothing: one registration serves both kinds of postback.
+    Public Sub RunScript(ByVal page As Page, ByVal script As String, Optional ByVal flag As Boolean = True)
         ScriptManager.RegisterStartupScript(page, page.GetType(), Guid.NewGuid().ToString(), script, True)
     End Sub
 
