@@ -21,11 +21,12 @@ Namespace Cylaza.Sysatro.CAS.Core
                 " LEFT JOIN ST_STOCK s ON s.ST_CODE = h.ST_CODE AND s.IT_CODE = d.IT_CODE LEFT JOIN SU_MASTER su ON su.SU_CODE = d.SU_CODE" &
                 " WHERE h.ST_CODE = @p0 AND d.ITN_AUTHORIZED = 0"
             Dim fromDay, toDay As Date
-            If Convert.ToString(indentNo).Trim.Length > 0 Then sql &= " AND h.IN_NO = @p1"
+            Dim indent As String = Convert.ToString(indentNo).Trim
+            If indent.Length > 0 Then sql &= " AND h.IN_NO = @p1"
             If ParseDay(fromDate, fromDay) And ParseDay(toDate, toDay) Then
                 sql &= " AND h.IND_DATE >= @p2 AND h.IND_DATE < @p3"
             End If
-            Return CasDatabase.GetTable(sql & " ORDER BY h.IN_NO, d.ITN_SLNO", storeCode, Convert.ToString(indentNo).Trim, fromDay, toDay.AddDays(1))
+            Return CasDatabase.GetTable(sql & " ORDER BY h.IN_NO, d.ITN_SLNO", storeCode, indent, fromDay, toDay.AddDays(1))
         End Function
 
         'In one transaction marks each line authorized and records the authorization; on any failure nothing is saved.
