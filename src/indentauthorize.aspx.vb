@@ -190,6 +190,7 @@ Partial Class PharmacyStore_IndentAuthorize
             Dim returnval As Boolean = objAuthorize.saveindentauthorize(list)
             If returnval = True Then
                 objGenFunction.RunScript(Me, "ShowError('Info','Selected Indent(s) Authorised');", False)
+                ViewState("consumptiondays") = objAuthorize.consumptiondays(Session("StoreCounter"), consmtntxt.Value)
                 rptbind()
                 objGenFunction.RunScript(Me, "$('#saveBTN').removeAttr('disabled');", True)
             Else
@@ -205,6 +206,7 @@ Partial Class PharmacyStore_IndentAuthorize
     End Sub
 
     Protected Sub consmtnbtn_ServerClick(sender As Object, e As EventArgs) Handles consmtnbtn.ServerClick
+        ViewState("consumptiondays") = New IndentAuthorizeBLL().consumptiondays(Session("StoreCounter"), consmtntxt.Value)
         rptbind()
     End Sub
 End Class

@@ -33,7 +33,7 @@ Public Class PageTests
         Dim store As String = NewStore()
         AddIndent(store, 21, Date.Today.AddDays(-10), "TIT1")
         AddIndent(store, 22, Date.Today.AddDays(-2), "TIT1")
-        Exec("INSERT INTO ST_ISSUE (ST_CODE, IT_CODE, SID_DATE, SIN_QTY) VALUES (@p0, 'TIT1', CURDATE() - INTERVAL 3 DAY, 45)", store)
+        Exec("INSERT INTO ST_ISSUE (ST_CODE, IT_CODE, SID_DATE, SIN_QTY) VALUES (@p0, 'TIT1', CURDATE() - INTERVAL 3 DAY, 45), (@p0, 'TIT1', CURDATE() - INTERVAL 25 DAY, 30)", store)
         Dim user As New Browser
         user.SignIn(store)
         Assert.Equal({21, 22}, user.Rows())
@@ -55,6 +55,7 @@ Public Class PageTests
     Public Sub AuthorizeRecordsTickedLinesWithAuthority_AndRefusesNoneTickedOrNoAuthority()
         Dim store As String = NewStore()
         Dim slno As Integer = AddIndent(store, 31, Date.Today, "TIT1", "TIT2")
+        Exec("INSERT INTO ST_ISSUE (ST_CODE, IT_CODE, SID_DATE, SIN_QTY) VALUES (@p0, 'TIT2', CURDATE() - INTERVAL 3 DAY, 45), (@p0, 'TIT2', CURDATE() - INTERVAL 25 DAY, 30)", store)
         Dim user As New Browser
         user.SignIn(store)
 
@@ -67,10 +68,11 @@ Public Class PageTests
         Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM IN_AUTHORIZE WHERE INC_SLNO = @p0", slno))
 
         user.Post(False, "Button2", "", "rptIndentAuthorize$ctl01$closechk", "on", "rptIndentAuthorize$ctl01$authoritytxt", "Dr Test",
-                  "rptIndentAuthorize$ctl01$authorityhidden", "Dr Test", "rptIndentAuthorize$ctl01$supltext", "Test supplier two", "rptIndentAuthorize$ctl01$suplhidden", "TSU2")
+                  "rptIndentAuthorize$ctl01$authorityhidden", "Dr Test", "rptIndentAuthorize$ctl01$supltext", "Test supplier two", "rptIndentAuthorize$ctl01$suplhidden", "TSU2", "consmtntxt", "20")
         Assert.Contains("ShowError('Info','Selected Indent(s) Authorised');", user.Html)
         Assert.Equal({31}, user.Rows())
         Assert.Equal("TIT2", user.RowValue("itcodehidden"))
+        Assert.Equal("68", user.RowValue("constxt"))
         Assert.Equal("TIT1|Dr Test|TSU2|Test supplier one|Test supplier two|TUS1",
             Scalar("SELECT CONCAT_WS('|', IT_CODE, DA_CODE, SU_CODE, SUC_BEFORE, SUC_AFTER, US_CODE) FROM IN_AUTHORIZE WHERE INC_SLNO = @p0", slno))
     End Sub
