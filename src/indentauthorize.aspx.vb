@@ -77,10 +77,10 @@ Partial Class PharmacyStore_IndentAuthorize
                 For i As Integer = 0 To consumptiontbl.Rows.Count - 1
                     Dim selectrr As String
                     If consumptiontbl.Rows(i)("IT_CODE") = consumption.Value Then
-                        If consmtntxt.Value = "0" Then
+                        If Val(consmtntxt.Value) = 0 Then
                             selectrr = 1
                         Else
-                            selectrr = consmtntxt.Value
+                            selectrr = Val(consmtntxt.Value)
                         End If
                         consumptiontext.Value = Math.Ceiling((Convert.ToInt32(consumptiontbl.Rows(i)("SIN_QTY")) / Convert.ToInt32(selectrr)) * 30)
                     End If

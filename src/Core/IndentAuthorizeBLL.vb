@@ -7,9 +7,9 @@ Namespace Cylaza.Sysatro.CAS.Core
 
     Public Class IndentAuthorizeBLL
 
-        'Per item (IT_CODE), the quantity issued from the store over the last days days (SIN_QTY).
+        'Per item (IT_CODE), the quantity issued from the store over the last days days (SIN_QTY); days that hold no number count as 0.
         Public Function consumptiondays(ByVal storeCode As String, ByVal days As String) As DataTable
-            Return CasDatabase.GetTable("SELECT IT_CODE, SUM(SIN_QTY) AS SIN_QTY FROM ST_ISSUE WHERE ST_CODE = @p0 AND SID_DATE >= CURDATE() - INTERVAL @p1 DAY GROUP BY IT_CODE", storeCode, Convert.ToInt32(days))
+            Return CasDatabase.GetTable("SELECT IT_CODE, SUM(SIN_QTY) AS SIN_QTY FROM ST_ISSUE WHERE ST_CODE = @p0 AND SID_DATE >= CURDATE() - INTERVAL @p1 DAY GROUP BY IT_CODE", storeCode, Convert.ToInt32(Val(days)))
         End Function
 
         'The store's indent lines not yet authorized, narrowed to one indent number and to indent dates
