@@ -201,6 +201,8 @@ Partial Class PharmacyStore_IndentAuthorize
         Catch ex As Exception
             Dim objGenFunction As New GenFunction
             objGenFunction.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , " & "Exception: " & ex.Message & " " & "Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            objGenFunction.RunScript(Me, "ShowError('Error','Selected Indent(s) Cannot be Authorised');", False)
+            objGenFunction.RunScript(Me, "$('#saveBTN').removeAttr('disabled');", True)
 
         End Try
     End Sub
