@@ -61,15 +61,6 @@ Partial Class PharmacyStore_IndentAuthorize
         Try
             If e.Item.ItemType = ListItemType.Item Or e.Item.ItemType = ListItemType.AlternatingItem Then
 
-                Dim InNoControl As New HtmlInputText
-                Dim InNdateControl As New HtmlInputText
-                Dim UScodeControl As New HtmlInputText
-                Dim ConsumptionControl As New HtmlInputText
-                Dim InNoHiddenControl As New HtmlInputHidden
-                Dim InNdateHiddenControl As New HtmlInputHidden
-                Dim UScodeHiddenControl As New HtmlInputHidden
-                Dim ConsumptionHiddenControl As New HtmlInputHidden
-
                 Dim consumption As HtmlInputHidden = e.Item.FindControl("conshidden")
                 Dim consumptiontext As HtmlInputText = e.Item.FindControl("constxt")
                 Dim consumptiontbl As New DataTable
@@ -127,7 +118,6 @@ Partial Class PharmacyStore_IndentAuthorize
 
     Protected Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Try
-            Dim chk As Integer = 0
             Dim objGenFunction As New GenFunction
             Dim objAuthorize As New IndentAuthorizeBLL
             Dim list = New List(Of IndentAuthorizeDto)()
