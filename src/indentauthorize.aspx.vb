@@ -19,10 +19,8 @@ Partial Class PharmacyStore_IndentAuthorize
 
             If Not IsPostBack Then
                 objGenFunction.CheckSession()
-                Dim consundays As New DataTable
                 Dim ObjIndentAuthoriseBLL As New IndentAuthorizeBLL
-                consundays = ObjIndentAuthoriseBLL.consumptiondays(Session("StoreCounter"), consmtntxt.Value)
-                ViewState("consumptiondays") = consundays
+                ViewState("consumptiondays") = ObjIndentAuthoriseBLL.consumptiondays(Session("StoreCounter"), consmtntxt.Value)
                 GetDecimalInformationToHiddenFields()
                 rptbind()
             End If
@@ -63,8 +61,7 @@ Partial Class PharmacyStore_IndentAuthorize
 
                 Dim consumption As HtmlInputHidden = e.Item.FindControl("conshidden")
                 Dim consumptiontext As HtmlInputText = e.Item.FindControl("constxt")
-                Dim consumptiontbl As New DataTable
-                consumptiontbl = ViewState("consumptiondays")
+                Dim consumptiontbl As DataTable = ViewState("consumptiondays")
                 For i As Integer = 0 To consumptiontbl.Rows.Count - 1
                     Dim selectrr As String
                     If consumptiontbl.Rows(i)("IT_CODE") = consumption.Value Then
@@ -86,7 +83,7 @@ Partial Class PharmacyStore_IndentAuthorize
     End Sub
     'AMEND END
     Public Sub rptbind()
-        Dim rrtable As New DataTable
+        Dim rrtable As DataTable
         Dim objindentauthorize As New IndentAuthorizeBLL
         Dim storecode As String = Session("StoreCounter")
 
@@ -124,8 +121,7 @@ Partial Class PharmacyStore_IndentAuthorize
             Dim rpt As Repeater = rptIndentAuthorize
             'code added item supplier combo
             Dim supl As New IndentPreparationBLL
-            Dim tblsupl As New DataTable
-            tblsupl = supl.GetSupplier("", "", "", "")
+            Dim tblsupl As DataTable = supl.GetSupplier("", "", "", "")
             'code added item supplier combo end
             For q As Integer = 0 To rptIndentAuthorize.Items.Count - 1
                 Dim dto As New IndentAuthorizeDto

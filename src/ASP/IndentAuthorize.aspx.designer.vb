@@ -367,9 +367,7 @@ Namespace ASP
             Dim container As RepeaterItem
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             container = CType(target.BindingContainer, RepeaterItem)
-            Dim hasDate As Boolean = Not IsDBNull(container.DataItem("IND_DATE"))
-            Dim dateFunctions As Global.GenFunction = New Global.GenFunction()
-            target.SetDataBoundString(0, Convert.ToString(If(hasDate, dateFunctions.GetDateString(CDate(container.DataItem("IND_DATE")), "dd/MM/yyyy"), ""), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, Convert.ToString(If(Not IsDBNull(container.DataItem("IND_DATE")), (New Global.GenFunction()).GetDateString(CDate(container.DataItem("IND_DATE")), "dd/MM/yyyy"), ""), CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>
