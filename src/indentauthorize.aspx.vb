@@ -59,18 +59,18 @@ Partial Class PharmacyStore_IndentAuthorize
         Try
             If e.Item.ItemType = ListItemType.Item Or e.Item.ItemType = ListItemType.AlternatingItem Then
 
-                Dim consumption As HtmlInputHidden = e.Item.FindControl("conshidden")
+                Dim consumptionItem As HtmlInputHidden = e.Item.FindControl("conshidden")
                 Dim consumptiontext As HtmlInputText = e.Item.FindControl("constxt")
                 Dim consumptiontbl As DataTable = ViewState("consumptiondays")
                 For i As Integer = 0 To consumptiontbl.Rows.Count - 1
-                    Dim selectrr As String
-                    If consumptiontbl.Rows(i)("IT_CODE") = consumption.Value Then
+                    Dim days As String
+                    If consumptiontbl.Rows(i)("IT_CODE") = consumptionItem.Value Then
                         If Val(consmtntxt.Value) = 0 Then
-                            selectrr = 1
+                            days = 1
                         Else
-                            selectrr = Val(consmtntxt.Value)
+                            days = Val(consmtntxt.Value)
                         End If
-                        consumptiontext.Value = Math.Ceiling((Convert.ToInt32(consumptiontbl.Rows(i)("SIN_QTY")) / Convert.ToInt32(selectrr)) * 30)
+                        consumptiontext.Value = Math.Ceiling((Convert.ToInt32(consumptiontbl.Rows(i)("SIN_QTY")) / Convert.ToInt32(days)) * 30)
                     End If
 
                 Next
@@ -83,14 +83,14 @@ Partial Class PharmacyStore_IndentAuthorize
     End Sub
     'AMEND END
     Public Sub rptbind()
-        Dim rrtable As DataTable
+        Dim indentLines As DataTable
         Dim objindentauthorize As New IndentAuthorizeBLL
         Dim storecode As String = Session("StoreCounter")
 
 
         If validateSearch() = True Then
-            rrtable = objindentauthorize.Authorizeload(storecode, txtIndentNo.Value, txtFdate.Value, txtTodate.Value)
-            rptIndentAuthorize.DataSource = rrtable
+            indentLines = objindentauthorize.Authorizeload(storecode, txtIndentNo.Value, txtFdate.Value, txtTodate.Value)
+            rptIndentAuthorize.DataSource = indentLines
             rptIndentAuthorize.DataBind()
         End If
 

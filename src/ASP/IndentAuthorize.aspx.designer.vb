@@ -641,8 +641,8 @@ Namespace ASP
             Dim itemDescText As HtmlInputText
             Dim itemCodeHidden As HtmlInputHidden
             Dim quantityLiteral As DataBoundLiteralControl
-            Dim constantText As HtmlInputText
-            Dim constantHidden As HtmlInputHidden
+            Dim consumptionText As HtmlInputText
+            Dim consumptionItem As HtmlInputHidden
             Dim supplierText As HtmlInputText
             Dim supplierHidden As HtmlInputHidden
             Dim incSlnoHidden As HtmlInputHidden
@@ -691,11 +691,11 @@ Namespace ASP
             parser.AddParsedSubObject(itemCodeHidden)
             quantityLiteral = Me.__BuildControl__control26()
             parser.AddParsedSubObject(quantityLiteral)
-            constantText = Me.__BuildControl__control27()
-            parser.AddParsedSubObject(constantText)
+            consumptionText = Me.__BuildControl__control27()
+            parser.AddParsedSubObject(consumptionText)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            "))
-            constantHidden = Me.__BuildControl__control28()
-            parser.AddParsedSubObject(constantHidden)
+            consumptionItem = Me.__BuildControl__control28()
+            parser.AddParsedSubObject(consumptionItem)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </td>" & vbCrLf & "                                        <td >" & vbCrLf & "                                            "))
             supplierText = Me.__BuildControl__control29()
             parser.AddParsedSubObject(supplierText)
@@ -762,7 +762,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control8(ByVal __ctrl As Control)
             Dim constantInput As HtmlInputText
-            Dim saveButton As Button
+            Dim saveTrigger As Button
             Dim indentNoInput As HtmlInputText
             Dim searchDateCheck As HtmlInputCheckBox
             Dim fromDateInput As HtmlInputText
@@ -800,8 +800,8 @@ Namespace ASP
             searchTrigger = Me.__BuildControlButton1()
             parser.AddParsedSubObject(searchTrigger)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            "))
-            saveButton = Me.__BuildControlButton2()
-            parser.AddParsedSubObject(saveButton)
+            saveTrigger = Me.__BuildControlButton2()
+            parser.AddParsedSubObject(saveTrigger)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            " & vbCrLf & "                        </div>" & vbCrLf & "                    "))
         End Sub
 
